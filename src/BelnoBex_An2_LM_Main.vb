@@ -727,6 +727,7 @@ Public Class BelnoBex_An2_LM_Main
             Dim RndCargo As Integer = Randomizer.Next(0, 440)
             tbCargoWeight.Value = RndCargo
         End If
+        Calculate()
 
     End Sub
 
