@@ -9,6 +9,7 @@ Public Class MainWindowTests
 
     Private ReadOnly Settings As Anna_Loadmanager.My.MySettings = Anna_Loadmanager.My.MySettings.Default
     Private Window As BelnoBex_An2_LM_Main
+    Private SimulatorFile As String
 
     Public Sub New()
         Settings.Unit = "KGS"
@@ -19,6 +20,7 @@ Public Class MainWindowTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Window.Dispose()
+        If SimulatorFile IsNot Nothing Then File.Delete(SimulatorFile)
     End Sub
 
     Private Function Start() As BelnoBex_An2_LM_Main
@@ -29,10 +31,10 @@ Public Class MainWindowTests
 
     ' A running simulator with tanks 1 and 2 and stations 0 to 13, all empty.
     Private Function Simulator(ByVal name As String) As String
-        Dim path As String = IO.Path.GetTempFileName()
-        File.WriteAllLines(path, {name, "tank 1 0", "tank 2 0"}.Concat(Enumerable.Range(0, 14).Select(Function(i) "station " & i & " 0")))
-        Environment.SetEnvironmentVariable("FSUIPC_SIMULATOR", path)
-        Return path
+        SimulatorFile = IO.Path.GetTempFileName()
+        File.WriteAllLines(SimulatorFile, {name, "tank 1 0", "tank 2 0"}.Concat(Enumerable.Range(0, 14).Select(Function(i) "station " & i & " 0")))
+        Environment.SetEnvironmentVariable("FSUIPC_SIMULATOR", SimulatorFile)
+        Return SimulatorFile
     End Function
 
     ' Raises a control's event as a user's mouse or key would, through its protected On... method.
