@@ -664,7 +664,7 @@ Public Class BelnoBex_An2_LM_Main
         End If
     End Sub
 
-    Private Sub tbCargoWeight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbCargoWeight.Click
+    Private Sub tbCargoWeight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbCargoWeight.Click, tbCargoWeight.ValueChanged
         Calculate()
 
     End Sub
@@ -727,7 +727,6 @@ Public Class BelnoBex_An2_LM_Main
             Dim RndCargo As Integer = Randomizer.Next(0, 440)
             tbCargoWeight.Value = RndCargo
         End If
-        Calculate()
 
     End Sub
 

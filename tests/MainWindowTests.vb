@@ -46,11 +46,6 @@ Public Class MainWindowTests
         Raise(seat, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
     End Sub
 
-    Private Sub SetCargo(ByVal weight As Integer)
-        Window.tbCargoWeight.Value = weight
-        Raise(Window.tbCargoWeight, "OnClick", EventArgs.Empty)
-    End Sub
-
     ' Runs the action and returns the text of the message box it shows, which is closed at once.
     Private Shared Function MessageShownBy(ByVal action As Action) As String
         Dim text As String = Nothing
@@ -124,16 +119,19 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub CargoTakesDigitsAndRecalculatesOnClick()
+    Public Sub CargoTakesDigitsAndRecalculatesOnChange()
         With Start()
             For Each key As Keys In {Keys.D0, Keys.D9, Keys.Back, Keys.A, Keys.NumPad5, Keys.OemMinus}
                 Dim e As New KeyEventArgs(key)
                 Raise(.tbCargoWeight, "OnKeyDown", e)
                 Assert.Equal(key = Keys.D0 OrElse key = Keys.D9 OrElse key = Keys.Back, Not e.SuppressKeyPress)
             Next
-            .tbCargoWeight.Value = 100
+            .tbCargoWeight.UpButton()
+            ' (7396 + 2.2) / 2.2 = 3363
+            Assert.Equal("3363", .tbTOW.Text)
+            .tbCargoWeight.DownButton()
             Assert.Equal("3362", .tbTOW.Text)
-            SetCargo(100)
+            .tbCargoWeight.Value = 100
             ' (7396 + 220) / 2.2 = 3461.8; Mt 118156.52 + 72 × 220 = 133996.52; / 7616 = 17.59 → 0.175
             Assert.Equal("3462", .tbTOW.Text)
             Assert.Equal("0.17", .tbLoadedAircraftMAC.Text)
@@ -161,7 +159,7 @@ Public Class MainWindowTests
     Public Sub OverloadIsShownAndCleared()
         With Start()
             ' (7396 + 6600) / 2.2 = 6362 kg, past 5500
-            SetCargo(3000)
+            .tbCargoWeight.Value = 3000
             Assert.Equal("6362", .tbTOW.Text)
             Assert.Equal(Color.Red, .tbTOW.BackColor)
             Assert.Equal("overloaded", .tbEmptyAircraftMAC.Text)
@@ -169,7 +167,7 @@ Public Class MainWindowTests
             Assert.Equal("Error - airplane overloaded!", .lblTrimSetting.Text)
             Assert.False(.pnlEmptyMAC.Visible)
             Assert.False(.pnlLoadedMAC.Visible)
-            SetCargo(0)
+            .tbCargoWeight.Value = 0
             Assert.Equal(Color.Green, .tbTOW.BackColor)
             Assert.Equal("0.1709", .tbEmptyAircraftMAC.Text)
             Assert.True(.pnlEmptyMAC.Visible AndAlso .pnlLoadedMAC.Visible)
@@ -182,7 +180,7 @@ Public Class MainWindowTests
             ClickSeat(.pnlPilot1)
             ClickSeat(.pnlSeat1)
             .TrackBarFuel.Value = 862
-            SetCargo(100)
+            .tbCargoWeight.Value = 100
             .MainMenuLBS.PerformClick()
             Assert.True(.MainMenuLBS.Checked AndAlso Not .MainMenuKg.Checked)
             Assert.Equal("LBS", Settings.Unit)
@@ -240,7 +238,7 @@ Public Class MainWindowTests
             ClickSeat(.pnlPilot1)
             ClickSeat(.pnlSeat5)
             .TrackBarFuel.Value = 500
-            SetCargo(50)
+            .tbCargoWeight.Value = 50
             .MainMenuNoPayload.PerformClick()
             Assert.Equal(Color.White, .pnlPilot1.BackColor)
             Assert.Equal(Color.White, .pnlSeat5.BackColor)
@@ -277,7 +275,7 @@ Public Class MainWindowTests
             ClickSeat(.pnlSeat1)
             ClickSeat(.pnlSeat3)
             .TrackBarFuel.Value = 862
-            SetCargo(100)
+            .tbCargoWeight.Value = 100
             Assert.Equal("Payload data and fuel loaded! Enjoy your An-2 ride!", MessageShownBy(AddressOf .btnSave.PerformClick))
         End With
         ' Fuel 862 / 2 = 431 kg a tank = 948 lbs; crew 187; cargo 220 / 12 = 18 on each seat, + 187 when filled
@@ -342,7 +340,7 @@ Public Class MainWindowTests
             ClickSeat(.pnlPilot1)
             ClickSeat(.pnlSeat12)
             .TrackBarFuel.Value = 1000
-            SetCargo(100)
+            .tbCargoWeight.Value = 100
             MessageShownBy(AddressOf .btnSave.PerformClick)
         End With
         ' 1000 / 2 a tank; cargo 100 / 12 = 8 on each seat, + 187 on seat 12
