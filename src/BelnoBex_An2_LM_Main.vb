@@ -14,14 +14,14 @@ Public Class BelnoBex_An2_LM_Main
     End Sub
 
     ''' <summary>
-    ''' Existing crew, passenger, cargo and fuel values are treated as lbs and divided by 2.2. This
-    ''' only holds when switching from lbs. At form load they are still 0, so the conversion has no
-    ''' effect there.
+    ''' A switch from lbs divides the existing crew, passenger, cargo and fuel values by 2.2. Choosing
+    ''' kg while kg is shown, as at form load, changes nothing but the checked item.
     ''' </summary>
     Private Sub MainMenuKg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainMenuKg.Click
         MainMenuKg.Checked = True
         MainMenuLBS.Checked = False
         My.Settings.Unit = "KGS"
+        If PassengerWeight = 85 Then Return
         ' This is the weight per seat in the current unit. It is 85 kg here and 187 lbs (85 × 2.2)
         ' in the lbs handler. ActivateSeat, ActivatePilotSeat and btnSave all use it.
         PassengerWeight = 85
@@ -67,6 +67,7 @@ Public Class BelnoBex_An2_LM_Main
         MainMenuKg.Checked = False
         MainMenuLBS.Checked = True
         My.Settings.Unit = "LBS"
+        If PassengerWeight = 187 Then Return
         PassengerWeight = 187
         ' Maximum is raised before Value is written, because a TrackBar throws if Value exceeds
         ' Maximum.

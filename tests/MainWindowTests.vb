@@ -181,6 +181,10 @@ Public Class MainWindowTests
             ClickSeat(.pnlSeat1)
             .TrackBarFuel.Value = 862
             .tbCargoWeight.Value = 100
+            .MainMenuKg.PerformClick()
+            Assert.True(.MainMenuKg.Checked)
+            Assert.Equal({"85", "85", "100", "862", "4494"}, {.tbCrewWeight.Text, .tbPassengerWeight.Text, .tbCargoWeight.Value.ToString(), .tbCurrentFuel.Text, .tbTOW.Text})
+            .MainMenuLBS.PerformClick()
             .MainMenuLBS.PerformClick()
             Assert.True(.MainMenuLBS.Checked AndAlso Not .MainMenuKg.Checked)
             Assert.Equal("LBS", Settings.Unit)
