@@ -421,6 +421,7 @@ Public Class BelnoBex_An2_LM_Main
             Dim Ms As Double 'Moment empty aircraft
             Dim Mcrew As Double 'Moment crew
             Dim Mcargo As Double 'Moment cargo
+            Dim Mpassenger As Double 'Moment passengers
             Dim Mt As Double 'Moment gesamt
             Dim WeightMainGearForces As Double
             Dim WeightMainGeartoGroundIfTailLifted As Double
@@ -477,12 +478,14 @@ Public Class BelnoBex_An2_LM_Main
             'Moment Per Item
             Ms = WeightTotal * H3           'Moment empty aircraft
             ' Each moment is weight in lbs times an arm from the same datum as H3. Negative arms
-            ' (crew, oil) lower G2, and positive arms (fuel, cargo) raise it.
+            ' (crew, oil) lower G2, and positive arms (fuel, cargo, passengers) raise it. btnSave
+            ' loads the cargo onto the 12 seats, so passengers take the cargo arm.
             Mcrew = -13.5 * Crew            'Moment crew
             Mf = Fuel * 37                  'Moment fuel
             Mo = Oil * -62.5                'Moment oil
             Mcargo = 72 * Cargo             'Moment cargo
-            Mt = Ms + Mcrew + Mf + Mo + Mcargo
+            Mpassenger = 72 * Passenger     'Moment passengers
+            Mt = Ms + Mcrew + Mf + Mo + Mcargo + Mpassenger
             'New Loaded Temporary MAC
             G2 = Round(Mt / TOW, 2)
             ' G2 is the total moment divided by TOW in lbs. The 2 subtracted here equals LRP, so

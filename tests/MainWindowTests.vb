@@ -3,7 +3,7 @@
 ' Each test opens the main window as the program does and uses it as its user would. Weights are
 ' worked out by hand from Calculate: the sum is in lbs (empty 7276 + oil 120 = 7396, kg × 2.2), and
 ' the loaded MAC is Round((Round(Mt / TOW, 2) - 2) / 89.33, 2) with Mt = 118156.52 - 13.5 crew
-' + 37 fuel + 72 cargo (lbs).
+' + 37 fuel + 72 (cargo + passengers) (lbs).
 Public Class MainWindowTests
     Implements IDisposable
 
@@ -88,9 +88,9 @@ Public Class MainWindowTests
             Assert.Equal(Color.Black, .pnlSeat2.BackColor)
             Assert.Equal("2", .tbPassengers.Text)
             Assert.Equal("170", .tbPassengerWeight.Text)
-            ' (7396 + 374) / 2.2 = 3531.8; Mt 118156.52 / 7770 = 15.21, (15.21 - 2) / 89.33 = 0.148
+            ' (7396 + 374) / 2.2 = 3531.8; Mt 118156.52 + 72 × 374 = 145084.52; / 7770 = 18.67 → 0.187
             Assert.Equal("3532", .tbTOW.Text)
-            Assert.Equal("0.15", .tbLoadedAircraftMAC.Text)
+            Assert.Equal("0.19", .tbLoadedAircraftMAC.Text)
             Assert.Equal("Trim for 2 seconds.", .lblTrimSetting.Text)
             ClickSeat(.pnlSeat1)
             Assert.Equal(Color.White, .pnlSeat1.BackColor)
