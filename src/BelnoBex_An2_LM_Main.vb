@@ -429,10 +429,10 @@ Public Class BelnoBex_An2_LM_Main
             Dim WeightTotal As Double 'Weight on main gear and tail
             Dim G1 As Double 'CG temporär
             Dim DistanceCGShiftForward As Double 'CG Shift forward
-            Dim Dist3 As Double 'Length of Y3 Distance to lift the tail
+            Dim WeightIncreaseDueToLift As Double 'Weight increase due to lift
             Dim LRP As Double 'Laengsrelevantes Planenmoment
             Dim G2 As Double '% MAC
-            Dim WeightIncreaseDueToLift As Double 'Weight Increase due to Lift
+            Dim WheelbaseWhenTailLifted As Double 'Wheelbase when tail is lifted
             Dim Gt As Double 'CG Temporaer beim Anheben
             Dim EmptyMAC As Double 'Empty aircraft % MAC, rounded
 
@@ -446,16 +446,16 @@ Public Class BelnoBex_An2_LM_Main
             WeightMainGeartoGroundIfTailLifted = WeightMainGearForces + 100
             HeightMainGeartoGround = 19
             WeightTotal = WeightMainGearForces + WT
-            ' Dist3 = 6376 − 6276 = 100. WeightIncreaseDueToLift below is the horizontal leg of a
-            ' right triangle with hypotenuse D1 and height 19: Sqrt(325² − 19²) ≈ 324.44, whatever
-            ' its name says.
-            Dist3 = WeightMainGeartoGroundIfTailLifted - WeightMainGearForces
+            ' WeightIncreaseDueToLift = 6376 − 6276 = 100. WheelbaseWhenTailLifted below is the
+            ' horizontal leg of a right triangle with hypotenuse D1 and height 19:
+            ' Sqrt(325² − 19²) ≈ 324.44.
+            WeightIncreaseDueToLift = WeightMainGeartoGroundIfTailLifted - WeightMainGearForces
             '////////////////////////////////////////////////////////////////////////////
             'CALCULATIONS
             'Temporary Lengthwise Balance
-            WeightIncreaseDueToLift = Sqrt((D1 ^ 2) - (HeightMainGeartoGround ^ 2))
+            WheelbaseWhenTailLifted = Sqrt((D1 ^ 2) - (HeightMainGeartoGround ^ 2))
             G1 = Round((WT * D1) / WeightTotal, 2)
-            Gt = Round((Dist3 * D1 * WeightIncreaseDueToLift) / (WeightTotal * HeightMainGeartoGround), 2)
+            Gt = Round((WeightIncreaseDueToLift * D1 * WheelbaseWhenTailLifted) / (WeightTotal * HeightMainGeartoGround), 2)
             L1 = 306.3                  'Length from main gear to tail
             BulkheadNr24toNr5 = 12.2
             'Definition of Sin Angle
@@ -533,8 +533,8 @@ Public Class BelnoBex_An2_LM_Main
             lbResults.Items.Add("Weight on Tail Gear: " & WT.ToString)
             lbResults.Items.Add("Weigth on Main Gear: " & WeightMainGearForces.ToString)
             lbResults.Items.Add("Weight on Main Gear If Tail Lifted: " & WeightMainGeartoGroundIfTailLifted.ToString)
-            lbResults.Items.Add("Weight increase due to lift: " & Dist3.ToString)
-            lbResults.Items.Add("Wheelbase when Tail Lifted: " & WeightIncreaseDueToLift.ToString)
+            lbResults.Items.Add("Weight increase due to lift: " & WeightIncreaseDueToLift.ToString)
+            lbResults.Items.Add("Wheelbase when Tail Lifted: " & WheelbaseWhenTailLifted.ToString)
             lbResults.Items.Add("Temporary Horizontal CG Location: " & G1.ToString)
             lbResults.Items.Add("Temproary Vertical CG Location: " & Gt.ToString)
             lbResults.Items.Add("DistanceBulkheadNr24ToNr5: " & L1.ToString)
