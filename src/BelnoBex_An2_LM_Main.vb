@@ -437,8 +437,8 @@ Public Class BelnoBex_An2_LM_Main
             Dim EmptyMAC As Double 'Empty aircraft % MAC, rounded
 
             'WEIGHT AND BALANCE - AIRCRAFT VARIABLES - ASSIGN VARIABLES
-            D1 = 325                  'Length from main gear to tail
-            H1 = 12.0                 'Height of CG if tail is lifted
+            D1 = LengthOfWheelBase    'Length from main gear to tail
+            H1 = HeightOfMainGear     'Height of CG if tail is lifted
             ' 6276 + 1000 = 7276. This is the same figure as Empty above, and Ms uses it as the
             ' empty-aircraft weight, so change both together.
             WeightMainGearForces = 6276
@@ -488,9 +488,9 @@ Public Class BelnoBex_An2_LM_Main
             Mt = Ms + Mcrew + Mf + Mo + Mcargo + Mpassenger
             'New Loaded Temporary MAC
             G2 = Round(Mt / TOW, 2)
-            ' G2 is the total moment divided by TOW in lbs. The 2 subtracted here equals LRP, so
-            ' keep the two in step. Like H4, the result is a fraction of MAC, not a percentage.
-            Dim G3 = Round((G2 - 2) / MAC, 2)
+            ' G2 is the total moment divided by TOW in lbs. Like H4, the result is a fraction of
+            ' MAC, not a percentage.
+            Dim G3 = Round((G2 - LRP) / MAC, 2)
             EmptyMAC = Round(H4, 4)
             tbEmptyAircraftMAC.Text = EmptyMAC.ToString
             tbLoadedAircraftMAC.Text = G3.ToString
