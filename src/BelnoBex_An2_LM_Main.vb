@@ -48,7 +48,7 @@ Public Class BelnoBex_An2_LM_Main
         End If
         tbCrewWeight.Text = crewweight.ToString
         tbPassengerWeight.Text = paxweight.ToString
-        tbCargoWeight.Value = CDec(cargoweight.ToString)
+        tbCargoWeight.Value = cargoweight
 
         'TOW
         Dim TOW As New Integer
@@ -207,7 +207,7 @@ Public Class BelnoBex_An2_LM_Main
             ' btnSave tests this exact text and the green colour to decide whether it is
             ' connected. Keep the strings identical.
             MainMenuFSUIPC.Text = "Cannot connect to FSUIPC..."
-            MainMenuFSUIPC.ToolTipText = ex.Message.ToString
+            MainMenuFSUIPC.ToolTipText = ex.Message
 
         End Try
     End Sub
@@ -497,7 +497,7 @@ Public Class BelnoBex_An2_LM_Main
             If tbPassengers.Text = "0" Then
                 lblTrimSetting.Text = "Trim for 1 second."
             Else
-                lblTrimSetting.Text = "Trim for " & tbPassengers.Text.ToString & " seconds."
+                lblTrimSetting.Text = "Trim for " & tbPassengers.Text & " seconds."
             End If
 
             'Calculate MAC on MAC Position Panel for the LoadManager
